@@ -1,0 +1,56 @@
+Partial Class Form1
+    Inherits System.Windows.Forms.Form
+
+    Friend WithEvents ListBox1 As ListBox
+    Friend WithEvents TabControl1 As TabControl
+    Friend WithEvents TabPage1 As TabPage
+    Friend WithEvents tbLANBENEX As TextBox
+    Friend WithEvents TabPage2 As TabPage
+    Friend WithEvents btUnicodeIVS検索 As Button
+    Friend WithEvents lbUnicode As Label
+    Friend WithEvents tbUnicode As TextBox
+    Friend WithEvents TabPage3 As TabPage
+    Friend WithEvents btMJNumberIVS検索 As Button
+    Friend WithEvents lbMJNumber As Label
+    Friend WithEvents tbMJNumber As TextBox
+    Friend WithEvents TabPage5 As TabPage
+    Friend WithEvents btKosekiIVS検索 As Button
+    Friend WithEvents lbKoseki As Label
+    Friend WithEvents tbKoseki As TextBox
+    Friend WithEvents TabPage4 As TabPage
+    Friend WithEvents btJuukiIVS検索 As Button
+    Friend WithEvents lbJuuki As Label
+    Friend WithEvents tbJuuki As TextBox
+    Friend WithEvents FlowLayoutPanel1 As FlowLayoutPanel
+    Friend WithEvents ContextMenuStrip1 As ContextMenuStrip
+    Friend WithEvents tsmPNGLink1 As ToolStripMenuItem
+    Friend WithEvents tsmMJNumberCopy1 As ToolStripMenuItem
+    Friend WithEvents btIVS検索 As Button
+    Friend WithEvents btBushuSoukaku As Button
+    Friend WithEvents tbYomi As TextBox
+    Friend WithEvents btRoma As Button
+    Friend WithEvents tbRoma As TextBox
+    Friend WithEvents tbKaten As TextBox
+    Friend WithEvents FlowLayoutPanel2 As FlowLayoutPanel
+    Friend WithEvents ToolTip1 As ToolTip
+    Friend WithEvents lbSoukaku As Label
+    Friend WithEvents lbYomi As Label
+    Friend WithEvents cmbBushu As ComboBox
+    Friend WithEvents cmbSoukaku As ComboBox
+    Friend WithEvents btKatakana As Button
+    Friend WithEvents btHiragana As Button
+    Friend WithEvents tbBushuYomiCount As TextBox
+    Friend WithEvents tbCharInfo As TextBox
+    Friend WithEvents NumUpDown As NumericUpDown
+    Friend WithEvents tbNUMMax As TextBox
+    Friend WithEvents ListBox2 As ListBox
+    Friend WithEvents btBushuIndexTable2 As Button
+    Friend WithEvents btBushuClear As Button
+    Friend WithEvents btSoukakuClear As Button
+    Friend WithEvents btYomiClear As Button
+    Friend WithEvents ContextMenuStrip2 As ContextMenuStrip
+    Friend WithEvents tsmCopy2 As ToolStripMenuItem
+    Friend WithEvents tsmCopyLANBENEX2 As ToolStripMenuItem
+    Friend WithEvents tsmMJNumberCopy2 As ToolStripMenuItem
+    Friend WithEvents ToolTip2 As ToolTip
+End Class

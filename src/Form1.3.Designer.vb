@@ -1,0 +1,55 @@
+Partial Class Form1
+    Inherits System.Windows.Forms.Form
+
+    Friend WithEvents tbString As Windows.Forms.TextBox
+    Friend WithEvents btIVDSplit As Windows.Forms.Button
+    Friend WithEvents btIVD検索 As Windows.Forms.Button
+    Friend WithEvents btKana検索 As Windows.Forms.Button
+    Friend WithEvents btKanaSplit As Windows.Forms.Button
+    Friend WithEvents ContextMenuStrip3 As Windows.Forms.ContextMenuStrip
+    Friend WithEvents tsmCopyLANBENEX3 As Windows.Forms.ToolStripMenuItem
+    Friend WithEvents cbIVD As Windows.Forms.CheckBox
+    Friend WithEvents btKanaIndexTable As Windows.Forms.Button
+    Friend WithEvents Label5 As Windows.Forms.Label
+    Friend WithEvents Button1 As Windows.Forms.Button
+    Friend WithEvents tbSearchCount As Windows.Forms.TextBox
+    Friend WithEvents cbKana As Windows.Forms.CheckBox
+    Friend WithEvents rbIVD As Windows.Forms.RadioButton
+    Friend WithEvents rbKana As Windows.Forms.RadioButton
+    Friend WithEvents rbLANBENEX As Windows.Forms.RadioButton
+    Friend WithEvents llbVersion As Windows.Forms.LinkLabel
+    Friend WithEvents btFormat As Windows.Forms.Button
+    Friend WithEvents lbNUMMax As Windows.Forms.Label
+    Friend WithEvents lbBushuYomiCount As Windows.Forms.Label
+    Friend WithEvents lbCharInfo As Windows.Forms.Label
+    Friend WithEvents lbSearchCount As Windows.Forms.Label
+    Friend WithEvents tsmCopyPUP1 As Windows.Forms.ToolStripMenuItem
+    Friend WithEvents ListBox3 As Windows.Forms.ListBox
+    Friend WithEvents tbKana As Windows.Forms.TextBox
+    Friend WithEvents ContextMenuStrip4 As Windows.Forms.ContextMenuStrip
+    Friend WithEvents tsmPNGLink4 As Windows.Forms.ToolStripMenuItem
+    Friend WithEvents ContextMenuStrip5 As Windows.Forms.ContextMenuStrip
+    Friend WithEvents tsmCopyHentaiKana As Windows.Forms.ToolStripMenuItem
+    Friend WithEvents tsmKokukenLink As Windows.Forms.ToolStripMenuItem
+    Friend WithEvents btBushuIndexTable As Windows.Forms.Button
+    Friend WithEvents tsmHentaiExpansion As Windows.Forms.ToolStripMenuItem
+    Friend WithEvents tsmPNGLink5 As Windows.Forms.ToolStripMenuItem
+    Friend WithEvents tsmLANBENEXExpansion As Windows.Forms.ToolStripMenuItem
+    Friend WithEvents tbIVD As Windows.Forms.TextBox
+    Friend WithEvents tsmIVDExpansion As Windows.Forms.ToolStripMenuItem
+    Friend WithEvents tsmMJNumberCopy3 As Windows.Forms.ToolStripMenuItem
+    Friend WithEvents BT_GJListView As Windows.Forms.Button
+    Friend WithEvents LBushu1 As Windows.Forms.Label
+    Friend WithEvents LBushu2 As Windows.Forms.Label
+    Friend WithEvents LBushu3 As Windows.Forms.Label
+    Friend WithEvents LBushu4 As Windows.Forms.Label
+    Friend WithEvents LBushu5 As Windows.Forms.Label
+    Friend WithEvents LBushu6 As Windows.Forms.Label
+    Friend WithEvents LBushu7 As Windows.Forms.Label
+    Friend WithEvents LBushu8 As Windows.Forms.Label
+    Friend WithEvents LBushu9 As Windows.Forms.Label
+    Friend WithEvents LBushu10 As Windows.Forms.Label
+    Friend WithEvents LBushu11 As Windows.Forms.Label
+    Friend WithEvents LBushu12 As Windows.Forms.Label
+    Friend WithEvents LBushu13 As Windows.Forms.Label
+End Class

@@ -1,0 +1,51 @@
+Partial Class Form1
+    Inherits System.Windows.Forms.Form
+
+    Friend WithEvents LBushu61 As Label
+    Friend WithEvents LBushu62 As Label
+    Friend WithEvents LBushu63 As Label
+    Friend WithEvents LBushu64 As Label
+    Friend WithEvents LBushu65 As Label
+    Friend WithEvents LBushu66 As Label
+    Friend WithEvents LBushu67 As Label
+    Friend WithEvents LBushu68 As Label
+    Friend WithEvents LBushu69 As Label
+    Friend WithEvents LBushu70 As Label
+    Friend WithEvents LBushu71 As Label
+    Friend WithEvents LBushu72 As Label
+    Friend WithEvents LBushu73 As Label
+    Friend WithEvents LBushu74 As Label
+    Friend WithEvents LBushu75 As Label
+    Friend WithEvents LBushu76 As Label
+    Friend WithEvents LBushu77 As Label
+    Friend WithEvents LBushu78 As Label
+    Friend WithEvents LBushu79 As Label
+    Friend WithEvents LBushu80 As Label
+    Friend WithEvents LBushu81 As Label
+    Friend WithEvents LBushu82 As Label
+    Friend WithEvents LBushu83 As Label
+    Friend WithEvents LBushu84 As Label
+    Friend WithEvents LBushu85 As Label
+    Friend WithEvents LBushu86 As Label
+    Friend WithEvents LBushu87 As Label
+    Friend WithEvents LBushu88 As Label
+    Friend WithEvents LBushu89 As Label
+    Friend WithEvents LBushu90 As Label
+    Friend WithEvents LBushu91 As Label
+    Friend WithEvents LBushu92 As Label
+    Friend WithEvents LBushu93 As Label
+    Friend WithEvents LBushu94 As Label
+    Friend WithEvents LBushu95 As Label
+    Friend WithEvents LBushu96 As Label
+    Friend WithEvents LBushu97 As Label
+    Friend WithEvents LBushu98 As Label
+    Friend WithEvents LBushu99 As Label
+    Friend WithEvents LBushu100 As Label
+    Friend WithEvents LBushu101 As Label
+    Friend WithEvents LBushu102 As Label
+    Friend WithEvents LBushu103 As Label
+    Friend WithEvents LBushu104 As Label
+    Friend WithEvents LBushu105 As Label
+    Friend WithEvents LBushu106 As Label
+    Friend WithEvents LBushu107 As Label
+End Class

@@ -1,0 +1,51 @@
+Partial Class Form1
+    Inherits System.Windows.Forms.Form
+
+    Friend WithEvents LBushu108 As Label
+    Friend WithEvents LBushu109 As Label
+    Friend WithEvents LBushu110 As Label
+    Friend WithEvents LBushu111 As Label
+    Friend WithEvents LBushu112 As Label
+    Friend WithEvents LBushu113 As Label
+    Friend WithEvents LBushu114 As Label
+    Friend WithEvents LBushu115 As Label
+    Friend WithEvents LBushu116 As Label
+    Friend WithEvents LBushu117 As Label
+    Friend WithEvents LBushu118 As Label
+    Friend WithEvents LBushu119 As Label
+    Friend WithEvents LBushu120 As Label
+    Friend WithEvents LBushu121 As Label
+    Friend WithEvents LBushu122 As Label
+    Friend WithEvents LBushu123 As Label
+    Friend WithEvents LBushu124 As Label
+    Friend WithEvents LBushu125 As Label
+    Friend WithEvents LBushu126 As Label
+    Friend WithEvents LBushu127 As Label
+    Friend WithEvents LBushu128 As Label
+    Friend WithEvents LBushu129 As Label
+    Friend WithEvents LBushu130 As Label
+    Friend WithEvents LBushu131 As Label
+    Friend WithEvents LBushu132 As Label
+    Friend WithEvents LBushu133 As Label
+    Friend WithEvents LBushu134 As Label
+    Friend WithEvents LBushu135 As Label
+    Friend WithEvents LBushu136 As Label
+    Friend WithEvents LBushu137 As Label
+    Friend WithEvents LBushu138 As Label
+    Friend WithEvents LBushu139 As Label
+    Friend WithEvents LBushu140 As Label
+    Friend WithEvents LBushu141 As Label
+    Friend WithEvents LBushu142 As Label
+    Friend WithEvents LBushu143 As Label
+    Friend WithEvents LBushu144 As Label
+    Friend WithEvents LBushu145 As Label
+    Friend WithEvents LBushu146 As Label
+    Friend WithEvents LBushu147 As Label
+    Friend WithEvents LBushu148 As Label
+    Friend WithEvents LBushu149 As Label
+    Friend WithEvents LBushu150 As Label
+    Friend WithEvents LBushu151 As Label
+    Friend WithEvents LBushu152 As Label
+    Friend WithEvents LBushu153 As Label
+    Friend WithEvents LBushu154 As Label
+End Class

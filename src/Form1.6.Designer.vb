@@ -1,0 +1,51 @@
+Partial Class Form1
+    Inherits System.Windows.Forms.Form
+
+    Friend WithEvents LBushu155 As Label
+    Friend WithEvents LBushu156 As Label
+    Friend WithEvents LBushu157 As Label
+    Friend WithEvents LBushu158 As Label
+    Friend WithEvents LBushu159 As Label
+    Friend WithEvents LBushu160 As Label
+    Friend WithEvents LBushu161 As Label
+    Friend WithEvents LBushu162 As Label
+    Friend WithEvents LBushu163 As Label
+    Friend WithEvents LBushu164 As Label
+    Friend WithEvents LBushu165 As Label
+    Friend WithEvents LBushu166 As Label
+    Friend WithEvents LBushu167 As Label
+    Friend WithEvents LBushu168 As Label
+    Friend WithEvents LBushu169 As Label
+    Friend WithEvents LBushu170 As Label
+    Friend WithEvents LBushu171 As Label
+    Friend WithEvents LBushu172 As Label
+    Friend WithEvents LBushu173 As Label
+    Friend WithEvents LBushu174 As Label
+    Friend WithEvents LBushu175 As Label
+    Friend WithEvents LBushu176 As Label
+    Friend WithEvents LBushu177 As Label
+    Friend WithEvents LBushu178 As Label
+    Friend WithEvents LBushu179 As Label
+    Friend WithEvents LBushu180 As Label
+    Friend WithEvents LBushu181 As Label
+    Friend WithEvents LBushu182 As Label
+    Friend WithEvents LBushu183 As Label
+    Friend WithEvents LBushu184 As Label
+    Friend WithEvents LBushu185 As Label
+    Friend WithEvents LBushu186 As Label
+    Friend WithEvents LBushu187 As Label
+    Friend WithEvents LBushu188 As Label
+    Friend WithEvents LBushu189 As Label
+    Friend WithEvents LBushu190 As Label
+    Friend WithEvents LBushu191 As Label
+    Friend WithEvents LBushu192 As Label
+    Friend WithEvents LBushu193 As Label
+    Friend WithEvents LBushu194 As Label
+    Friend WithEvents LBushu195 As Label
+    Friend WithEvents LBushu196 As Label
+    Friend WithEvents LBushu197 As Label
+    Friend WithEvents LBushu198 As Label
+    Friend WithEvents LBushu199 As Label
+    Friend WithEvents LBushu200 As Label
+    Friend WithEvents LBushu201 As Label
+End Class
