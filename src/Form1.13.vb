@@ -616,7 +616,7 @@ Partial Public Class Form1
         ' arrayBushuKakuYomi.
         Dim getBushuKakuYomi =
                   From dic In arrayBushuKakuYomi
-                    Where dic.dicUCS Like strGJNumber OrElse dic.dicLANBENEX Like strGJNumber
+                    Where dic.dicMJ Like strGJNumber
                       Order By dic.dicMJ Ascending
           Select dic
         Try

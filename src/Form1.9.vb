@@ -138,17 +138,16 @@ Partial Public Class Form1
     'IVS検索
     Private Sub BushuSoukakuSearch5(ByVal strBushu As String, ByVal strSoukaku As String, ByVal strYomi As String)
 
-        ' Finds records with exactly this radical and total stroke count, then sets up paging of
-        ' 80 per page. strYomi is not used.
+        ' Finds records whose radicals, total strokes and readings match the three Like patterns,
+        ' sorted by total strokes, then sets up paging of 80 per page.
         Try
             Me.ListBox1.Items.Clear()
             Me.intBushuYomiCount = 0
 
-            ' dicBushu is compared with = and not Like, so strBushu must be the stored form,
-            ' underscores included. A non-numeric strSoukaku makes CInt throw inside the query,
-            ' and the Catch reports it.
-            Dim q = From n In arrayBushuKakuYomi Where n.dicBushu = strBushu _
-                    And n.dicIntSoukaku = CInt(strSoukaku) _
+            ' The patterns come in the stored forms' shape: "*_12_*" or "_*_" for dicBushu
+            ' ("_140____"), "_8_" or "_*_" for dicSoukaku ("_12_"), "*_くず_*" or "*_*_*" for dicYomi.
+            Dim q = From n In arrayBushuKakuYomi Where n.dicBushu Like strBushu _
+                    And n.dicSoukaku Like strSoukaku And n.dicYomi Like strYomi _
                     Order By n.dicIntSoukaku _
                     Select n
 
