@@ -269,7 +269,7 @@ Partial Public Class Form1
     End Sub
 
     ''' <summary>
-    ''' Fills the mj arrays with every record whose dicLANBENEX matches the built pattern, sorted by
+    ''' Fills the mj arrays with every record whose dicUnicode matches the built pattern, sorted by
     ''' dicLANBENEX, and sets intSearchCount.
     ''' </summary>
     Private Sub UnicodeLANBENEXSearch5(strUnicode As String)
@@ -277,11 +277,12 @@ Partial Public Class Form1
             ListBox1.Items.Clear()
             intSearchCount = 0
 
-            ' In Like only ?, *, # and [ ] are wildcards; "+" and "_" are literal, so without a
-            ' wildcard from the caller this is an exact match. Example: 4E00 becomes U+4E00_.
-            strUnicode = "U+" + strUnicode + "_"
+            ' In Like only ?, *, # and [ ] are wildcards; "+" and "_" are literal. dicUnicode holds
+            ' UCS & "_:U+" & IVS, e.g. "U+4E00_:U+4E00_E0100", or "_:U+4E00_E0101" for an IVS-only
+            ' row, so 4E00 becomes *U+4E00_* and finds every row of that base.
+            strUnicode = "*U+" + strUnicode + "_*"
             Dim query = From MJGJ In arrayMJGJ
-                        Where CBool(MJGJ.dicLANBENEX Like strUnicode)
+                        Where CBool(MJGJ.dicUnicode Like strUnicode)
                         Order By MJGJ.dicLANBENEX
                         Select MJGJ
 
@@ -294,6 +295,7 @@ Partial Public Class Form1
             ReDim mjJuuki(query.Count - 1)
             ReDim mjUCS(query.Count - 1)
             ReDim mjLANBENEX(query.Count - 1)
+            ReDim mjMapPUP(query.Count - 1)
             Dim i As Integer = 0
             For Each mj As MJGJ In query
                 mjID(i) = mj.dicID
@@ -345,6 +347,7 @@ Partial Public Class Form1
             ReDim mjJuuki(query.Count - 1)
             ReDim mjUCS(query.Count - 1)
             ReDim mjLANBENEX(query.Count - 1)
+            ReDim mjMapPUP(query.Count - 1)
             Dim i As Integer = 0
             For Each mj As MJGJ In query
                 mjID(i) = mj.dicID
@@ -393,6 +396,7 @@ Partial Public Class Form1
             ReDim mjJuuki(query.Count - 1)
             ReDim mjUCS(query.Count - 1)
             ReDim mjLANBENEX(query.Count - 1)
+            ReDim mjMapPUP(query.Count - 1)
             Dim i As Integer = 0
             For Each mj As MJGJ In query
                 mjID(i) = mj.dicID
@@ -441,6 +445,7 @@ Partial Public Class Form1
             ReDim mjJuuki(query.Count - 1)
             ReDim mjUCS(query.Count - 1)
             ReDim mjLANBENEX(query.Count - 1)
+            ReDim mjMapPUP(query.Count - 1)
             Dim i As Integer = 0
             For Each mj As MJGJ In query
                 mjID(i) = mj.dicID

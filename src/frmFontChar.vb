@@ -27,7 +27,7 @@ Public Class frmFontChar
     ''' Copies the character stored in Form1, not the label text, so the clipboard gets whatever
     ''' Form1 last set.
     ''' </summary>
-    Private Sub lbExpansion_DoubleClick(sender As Object, e As EventArgs) Handles lbExpansion.DoubleClick
+    Private Sub lbExpansion_DoubleClick(sender As Object, e As EventArgs) Handles lbExpansion.DoubleClick, tsmCharCopy.Click
         Try
 
             Dim strChar As String = Form1.strExpansionChar
@@ -57,6 +57,25 @@ Public Class frmFontChar
             MessageBox.Show(ex.Message)
         End Try
 
+    End Sub
+
+    ''' <summary>
+    ''' Copies the MJ number that Form1 put in this window's title.
+    ''' </summary>
+    Private Sub tsmMJNumberCopy_Click(sender As Object, e As EventArgs) Handles tsmMJNumberCopy.Click
+        Try
+            Dim MJ As String = Me.Text
+            If Not (MJ = "") Then
+                Dim data As New DataObject
+                data.SetData(DataFormats.Text, MJ)
+                Clipboard.SetDataObject(data, True)
+                MessageBox.Show("コピーしました。", "MJ番号 コピー")
+            Else
+                MessageBox.Show("MJ番号なし", "MJ番号 コピー")
+            End If
+        Catch ex As Exception
+            MessageBox.Show(ex.Message)
+        End Try
     End Sub
 
 End Class
