@@ -287,8 +287,8 @@ Partial Public Class Form1
                 btIVS検索.Visible = True
                 btIVD検索.Enabled = True
                 btIVD検索.Visible = True
-                btKana検索.Enabled = True
-                btKana検索.Visible = True
+                btKana検索.Enabled = False
+                btKana検索.Visible = False
                 With TabControl1
                     .TabPages.Add(TabPage2)
                     .TabPages.Add(TabPage3)

@@ -19,6 +19,15 @@ Partial Public Class Form1
         '         特記｜
         '***************************************************************************************
         Try
+            ' The controls of the previous call are disposed before new ones take their slots.
+            For i As Integer = 0 To 59
+                If LL(i) IsNot Nothing Then
+                    LL(i).Dispose()
+                    PB(i).Dispose()
+                    LB(i).Dispose()
+                    LHentai(i).Dispose()
+                End If
+            Next
             '---文字表示用コントロールラベル
             LabelLL1 = New System.Windows.Forms.Label
             ' The fields numbered 1 to 60 here must stay in step with the sixty array slots filled

@@ -15,7 +15,7 @@ Partial Public Class Form1
     Private Sub LBControlCreate5UCS(ByVal intControlCount As Integer)
         Try
             ListBox3.Items.Clear()
-            ' Controls.Clear detaches the previous tiles from the panel without disposing them.
+            ' Controls.Clear detaches the previous tiles from the panel; LBControl disposes them.
             FlowLayoutPanel1.Controls.Clear()
 
             ' The loop indexes LL, PB and LB up to intControlCount - 1, so each array must be at

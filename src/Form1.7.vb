@@ -146,12 +146,11 @@ Partial Public Class Form1
             Dim strPBName As String = DirectCast(sender, PictureBox).Name
             ' "PictureBox" is ten characters long, so PictureBox1 maps to slot 0.
             Dim idx As Integer = Convert.ToInt32(strPBName.Substring(10, strPBName.Length - 10)) - 1
-            ' This handler uses its own index, intPBIndex, which is separate from the one the
-            ' label handler keeps.
-            LL(intPBIndex).BackColor = FlowLayoutPanel1.BackColor
-            PB(intPBIndex).BackColor = FlowLayoutPanel1.BackColor
+            ' This handler uses intLLIndex, the same index the label handler and the menus keep.
+            LL(intLLIndex).BackColor = FlowLayoutPanel1.BackColor
+            PB(intLLIndex).BackColor = FlowLayoutPanel1.BackColor
             PB(idx).BackColor = Color.Yellow
-            intPBIndex = idx
+            intLLIndex = idx
             BushuSoukakuSearch5MJ(mjMJ(idx))
             FlowLayoutPanel1.Focus()
         Catch ex As Exception
@@ -424,7 +423,7 @@ Partial Public Class Form1
             ' For "MJ009227" this takes "09" from the position five characters from the end,
             ' giving the folder "0090000". Input under six characters throws and returns an empty
             ' string.
-            Dim zeroString As String = "0" & strMJ.Substring(strMJ.Length - 5, 2) & "000"
+            Dim zeroString As String = "0" & strMJ.Substring(strMJ.Length - 5, 2) & "0000"
             'http://mojikiban.ipa.go.jp/mjmojiichiran/SVGfiles/0090000/MJ009227.svg
             strSVGLink += zeroString + "/" + MJ + strMJCode + ".svg"
             Return strSVGLink
@@ -627,6 +626,8 @@ Partial Public Class Form1
                         Else
                             check = False
                         End If
+                    Case Else
+                        check = False
                 End Select
             Else
                 If strS.Length = 4 Then

@@ -141,6 +141,7 @@ Partial Public Class Form1
             Next
 
             LL(intAryIndex).BackColor = Color.Yellow
+            Call CopyFromTextBox_LANBENEX(intAryIndex)
 
         Catch ex As Exception
             MessageBox.Show(ex.Message)

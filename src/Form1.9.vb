@@ -189,11 +189,12 @@ Partial Public Class Form1
                 End If
                 intBushuYomiCount += 1
             Next
-            ' With no hits, lbNUMMax and NumUpDown.Maximum keep the values from the previous
-            ' search.
+            ' With no hits, lbNUMMax is cleared and NumUpDown.Maximum goes back to one page.
             If intBushuYomiCount = 0 Then
                 MessageBox.Show("該当なし")
                 lbBushuYomiCount.Text = intBushuYomiCount.ToString
+                lbNUMMax.Text = ""
+                Me.NumUpDown.Maximum = 1
                 Exit Sub
             Else
                 lbBushuYomiCount.Text = "(  " & intBushuYomiCount.ToString & "  )"

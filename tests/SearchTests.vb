@@ -19,6 +19,7 @@ Public Class SearchTests
                    Assert.Equal({"葛", "葛" & ChrW(&HDB40) & ChrW(&HDD01), "葛" & ChrW(&HDB40) & ChrW(&HDD02), "葛" & ChrW(&HDB40) & ChrW(&HDD03)}, Glyphs(f))
                    Assert.Equal({"LabelLL1"}, Highlighted(f))
                    Assert.StartsWith("MJ020929" & vbCrLf & "部首 : 艸 (6画 140)", f.lbCharInfo.Text)
+                   Dim firstCell = UI.Field(Of Label())(f, "LL")(0)
 
                    ' F12 after a character with its selector: the caret sits after the selector.
                    f.tbLANBENEX.Text = "邊葛" & ChrW(&HDB40) & ChrW(&HDD02) & "x"
@@ -26,6 +27,8 @@ Public Class SearchTests
                    UI.Invoke(f, "tbLANBENEX_KeyDown", f.tbLANBENEX, New KeyEventArgs(Keys.F12))
                    Assert.Equal(4, Glyphs(f).Length)
                    Assert.Equal({"LabelLL3"}, Highlighted(f))
+                   ' The next search disposes the cells it replaces.
+                   Assert.True(firstCell.IsDisposed)
 
                    ' A base character outside the BMP is read as one surrogate pair.
                    f.tbLANBENEX.Text = "吉" & ChrW(&HD842) & ChrW(&HDFB7)
