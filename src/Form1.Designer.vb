@@ -233,7 +233,7 @@ Partial Class Form1
         btUnicodeIVS検索.Font = New Drawing.Font(SFONT, 9F, Drawing.FontStyle.Regular, Drawing.GraphicsUnit.Point, CByte(128))
         btUnicodeIVS検索.Location = New Drawing.Point(280, 19)
         btUnicodeIVS検索.Name = "btUnicodeIVS検索"
-        btUnicodeIVS検索.Size = New Drawing.Size(70, DICFONTSIZE)
+        btUnicodeIVS検索.Size = New Drawing.Size(70, 30)
         btUnicodeIVS検索.TabIndex = 96
         btUnicodeIVS検索.Text = "検索"
         btUnicodeIVS検索.UseVisualStyleBackColor = True
@@ -242,7 +242,7 @@ Partial Class Form1
         ' 
         lbUnicode.AutoSize = True
         lbUnicode.Font = New Drawing.Font(SFONT, 11.25F, Drawing.FontStyle.Regular, Drawing.GraphicsUnit.Point, CByte(128))
-        lbUnicode.Location = New Drawing.Point(40, WIN7DICFONTSIZE)
+        lbUnicode.Location = New Drawing.Point(40, 22)
         lbUnicode.Name = "lbUnicode"
         lbUnicode.Size = New Drawing.Size(33, 23)
         lbUnicode.TabIndex = 95
@@ -275,7 +275,7 @@ Partial Class Form1
         btMJNumberIVS検索.Font = New Drawing.Font(SFONT, 9F, Drawing.FontStyle.Regular, Drawing.GraphicsUnit.Point, CByte(128))
         btMJNumberIVS検索.Location = New Drawing.Point(280, 19)
         btMJNumberIVS検索.Name = "btMJNumberIVS検索"
-        btMJNumberIVS検索.Size = New Drawing.Size(70, DICFONTSIZE)
+        btMJNumberIVS検索.Size = New Drawing.Size(70, 30)
         btMJNumberIVS検索.TabIndex = 99
         btMJNumberIVS検索.Text = "検索"
         btMJNumberIVS検索.UseVisualStyleBackColor = True
@@ -284,7 +284,7 @@ Partial Class Form1
         ' 
         lbMJNumber.AutoSize = True
         lbMJNumber.Font = New Drawing.Font(SFONT, 9.75F, Drawing.FontStyle.Regular, Drawing.GraphicsUnit.Point, CByte(128))
-        lbMJNumber.Location = New Drawing.Point(WIN7DICFONTSIZE, WIN7DICFONTSIZE)
+        lbMJNumber.Location = New Drawing.Point(22, 22)
         lbMJNumber.Name = "lbMJNumber"
         lbMJNumber.Size = New Drawing.Size(54, 20)
         lbMJNumber.TabIndex = 98
@@ -317,7 +317,7 @@ Partial Class Form1
         btKosekiIVS検索.Font = New Drawing.Font(SFONT, 9F, Drawing.FontStyle.Regular, Drawing.GraphicsUnit.Point, CByte(128))
         btKosekiIVS検索.Location = New Drawing.Point(280, 19)
         btKosekiIVS検索.Name = "btKosekiIVS検索"
-        btKosekiIVS検索.Size = New Drawing.Size(70, DICFONTSIZE)
+        btKosekiIVS検索.Size = New Drawing.Size(70, 30)
         btKosekiIVS検索.TabIndex = 105
         btKosekiIVS検索.Text = "検索"
         btKosekiIVS検索.UseVisualStyleBackColor = True
@@ -359,7 +359,7 @@ Partial Class Form1
         btJuukiIVS検索.Font = New Drawing.Font(SFONT, 9F, Drawing.FontStyle.Regular, Drawing.GraphicsUnit.Point, CByte(128))
         btJuukiIVS検索.Location = New Drawing.Point(280, 19)
         btJuukiIVS検索.Name = "btJuukiIVS検索"
-        btJuukiIVS検索.Size = New Drawing.Size(70, DICFONTSIZE)
+        btJuukiIVS検索.Size = New Drawing.Size(70, 30)
         btJuukiIVS検索.TabIndex = 102
         btJuukiIVS検索.Text = "検索"
         btJuukiIVS検索.UseVisualStyleBackColor = True
@@ -368,7 +368,7 @@ Partial Class Form1
         ' 
         lbJuuki.AutoSize = True
         lbJuuki.Font = New Drawing.Font(SFONT, 11.25F, Drawing.FontStyle.Regular, Drawing.GraphicsUnit.Point, CByte(128))
-        lbJuuki.Location = New Drawing.Point(40, WIN7DICFONTSIZE)
+        lbJuuki.Location = New Drawing.Point(40, 22)
         lbJuuki.Name = "lbJuuki"
         lbJuuki.Size = New Drawing.Size(29, 23)
         lbJuuki.TabIndex = 101
@@ -415,19 +415,19 @@ Partial Class Form1
         ' tsmPNGLink1
         ' 
         tsmPNGLink1.Name = "tsmPNGLink1"
-        tsmPNGLink1.Size = New Drawing.Size(141, WIN7DICFONTSIZE)
+        tsmPNGLink1.Size = New Drawing.Size(141, 22)
         tsmPNGLink1.Text = "PNG画像"
         ' 
         ' tsmCopyPUP1
         ' 
         tsmCopyPUP1.Name = "tsmCopyPUP1"
-        tsmCopyPUP1.Size = New Drawing.Size(141, WIN7DICFONTSIZE)
+        tsmCopyPUP1.Size = New Drawing.Size(141, 22)
         tsmCopyPUP1.Text = "コピー(PUP)"
         ' 
         ' tsmMJNumberCopy1
         ' 
         tsmMJNumberCopy1.Name = "tsmMJNumberCopy1"
-        tsmMJNumberCopy1.Size = New Drawing.Size(141, WIN7DICFONTSIZE)
+        tsmMJNumberCopy1.Size = New Drawing.Size(141, 22)
         tsmMJNumberCopy1.Text = "MJ番号 コピー"
         ' 
         ' btBushuSoukaku
@@ -462,7 +462,7 @@ Partial Class Form1
         ' tbRoma
         ' 
         tbRoma.Font = New Drawing.Font("MS UI Gothic", 12F, Drawing.FontStyle.Regular, Drawing.GraphicsUnit.Point, CByte(128))
-        tbRoma.Location = New Drawing.Point(813, BY_CHARCOUNT)
+        tbRoma.Location = New Drawing.Point(813, 80)
         tbRoma.Name = "tbRoma"
         tbRoma.Size = New Drawing.Size(113, 23)
         tbRoma.TabIndex = 152
@@ -633,7 +633,7 @@ Partial Class Form1
         ' btSoukakuClear
         ' 
         btSoukakuClear.Font = New Drawing.Font(SFONT, 8.25F, Drawing.FontStyle.Regular, Drawing.GraphicsUnit.Point, CByte(128))
-        btSoukakuClear.Location = New Drawing.Point(562, WIN7MANFONTSIZE)
+        btSoukakuClear.Location = New Drawing.Point(562, 42)
         btSoukakuClear.Name = "btSoukakuClear"
         btSoukakuClear.Size = New Drawing.Size(20, 25)
         btSoukakuClear.TabIndex = 186
@@ -660,25 +660,25 @@ Partial Class Form1
         ' tsmCopy2
         ' 
         tsmCopy2.Name = "tsmCopy2"
-        tsmCopy2.Size = New Drawing.Size(170, WIN7DICFONTSIZE)
+        tsmCopy2.Size = New Drawing.Size(170, 22)
         tsmCopy2.Text = "コピー (UCS)"
         ' 
         ' tsmCopyLANBENEX2
         ' 
         tsmCopyLANBENEX2.Name = "tsmCopyLANBENEX2"
-        tsmCopyLANBENEX2.Size = New Drawing.Size(170, WIN7DICFONTSIZE)
+        tsmCopyLANBENEX2.Size = New Drawing.Size(170, 22)
         tsmCopyLANBENEX2.Text = "コピー (LANBENEX)"
         ' 
         ' tsmMJNumberCopy2
         ' 
         tsmMJNumberCopy2.Name = "tsmMJNumberCopy2"
-        tsmMJNumberCopy2.Size = New Drawing.Size(170, WIN7DICFONTSIZE)
+        tsmMJNumberCopy2.Size = New Drawing.Size(170, 22)
         tsmMJNumberCopy2.Text = "コピー (文字図形名)"
         ' 
         ' tsmLANBENEXExpansion
         ' 
         tsmLANBENEXExpansion.Name = "tsmLANBENEXExpansion"
-        tsmLANBENEXExpansion.Size = New Drawing.Size(170, WIN7DICFONTSIZE)
+        tsmLANBENEXExpansion.Size = New Drawing.Size(170, 22)
         tsmLANBENEXExpansion.Text = "拡大"
         ' 
         ' tbString
@@ -723,13 +723,13 @@ Partial Class Form1
         ' tsmCopyLANBENEX3
         ' 
         tsmCopyLANBENEX3.Name = "tsmCopyLANBENEX3"
-        tsmCopyLANBENEX3.Size = New Drawing.Size(99, WIN7DICFONTSIZE)
+        tsmCopyLANBENEX3.Size = New Drawing.Size(99, 22)
         tsmCopyLANBENEX3.Text = "コピー"
         ' 
         ' tsmIVDExpansion
         ' 
         tsmIVDExpansion.Name = "tsmIVDExpansion"
-        tsmIVDExpansion.Size = New Drawing.Size(99, WIN7DICFONTSIZE)
+        tsmIVDExpansion.Size = New Drawing.Size(99, 22)
         tsmIVDExpansion.Text = "拡大"
         ' 
         ' cbIVD
@@ -738,7 +738,7 @@ Partial Class Form1
         cbIVD.Font = New Drawing.Font(SFONT, 9F, Drawing.FontStyle.Regular, Drawing.GraphicsUnit.Point, CByte(128))
         cbIVD.Location = New Drawing.Point(949, 154)
         cbIVD.Name = "cbIVD"
-        cbIVD.Size = New Drawing.Size(270, WIN7DICFONTSIZE)
+        cbIVD.Size = New Drawing.Size(270, 22)
         cbIVD.TabIndex = 192
         cbIVD.Text = "IVD_SequencesでAdobe-Japan1も表示する"
         cbIVD.UseVisualStyleBackColor = True
@@ -789,7 +789,7 @@ Partial Class Form1
         rbIVD.Font = New Drawing.Font(SFONT, 9F, Drawing.FontStyle.Regular, Drawing.GraphicsUnit.Point, CByte(128))
         rbIVD.Location = New Drawing.Point(821, 592)
         rbIVD.Name = "rbIVD"
-        rbIVD.Size = New Drawing.Size(330, WIN7DICFONTSIZE)
+        rbIVD.Size = New Drawing.Size(330, 22)
         rbIVD.TabIndex = 197
         rbIVD.TabStop = True
         rbIVD.Text = "IVD検索 (IVD_Sequences) Adobe-Japan1・Moji_Joho"
@@ -801,7 +801,7 @@ Partial Class Form1
         rbKana.Font = New Drawing.Font(SFONT, 9F, Drawing.FontStyle.Regular, Drawing.GraphicsUnit.Point, CByte(128))
         rbKana.Location = New Drawing.Point(821, 613)
         rbKana.Name = "rbKana"
-        rbKana.Size = New Drawing.Size(136, WIN7DICFONTSIZE)
+        rbKana.Size = New Drawing.Size(136, 22)
         rbKana.TabIndex = 198
         rbKana.TabStop = True
         rbKana.Text = "仮名検索 (変体仮名)"
@@ -813,7 +813,7 @@ Partial Class Form1
         rbLANBENEX.Font = New Drawing.Font(SFONT, 9F, Drawing.FontStyle.Regular, Drawing.GraphicsUnit.Point, CByte(128))
         rbLANBENEX.Location = New Drawing.Point(821, 571)
         rbLANBENEX.Name = "rbLANBENEX"
-        rbLANBENEX.Size = New Drawing.Size(148, WIN7DICFONTSIZE)
+        rbLANBENEX.Size = New Drawing.Size(148, 22)
         rbLANBENEX.TabIndex = 199
         rbLANBENEX.TabStop = True
         rbLANBENEX.Text = "IVS検索 (MJ文字情報)"
@@ -895,7 +895,7 @@ Partial Class Form1
         ' tsmPNGLink4
         ' 
         tsmPNGLink4.Name = "tsmPNGLink4"
-        tsmPNGLink4.Size = New Drawing.Size(122, WIN7DICFONTSIZE)
+        tsmPNGLink4.Size = New Drawing.Size(122, 22)
         tsmPNGLink4.Text = "PNG画像"
         ' 
         ' ContextMenuStrip5
@@ -908,31 +908,31 @@ Partial Class Form1
         ' tsmPNGLink5
         ' 
         tsmPNGLink5.Name = "tsmPNGLink5"
-        tsmPNGLink5.Size = New Drawing.Size(182, WIN7DICFONTSIZE)
+        tsmPNGLink5.Size = New Drawing.Size(182, 22)
         tsmPNGLink5.Text = "PNG画僧"
         ' 
         ' tsmCopyHentaiKana
         ' 
         tsmCopyHentaiKana.Name = "tsmCopyHentaiKana"
-        tsmCopyHentaiKana.Size = New Drawing.Size(182, WIN7DICFONTSIZE)
+        tsmCopyHentaiKana.Size = New Drawing.Size(182, 22)
         tsmCopyHentaiKana.Text = "コピー"
         ' 
         ' tsmMJNumberCopy3
         ' 
         tsmMJNumberCopy3.Name = "tsmMJNumberCopy3"
-        tsmMJNumberCopy3.Size = New Drawing.Size(182, WIN7DICFONTSIZE)
+        tsmMJNumberCopy3.Size = New Drawing.Size(182, 22)
         tsmMJNumberCopy3.Text = "コピー(MJ文字図形名)"
         ' 
         ' tsmKokukenLink
         ' 
         tsmKokukenLink.Name = "tsmKokukenLink"
-        tsmKokukenLink.Size = New Drawing.Size(182, WIN7DICFONTSIZE)
+        tsmKokukenLink.Size = New Drawing.Size(182, 22)
         tsmKokukenLink.Text = "リンク (国語研)"
         ' 
         ' tsmHentaiExpansion
         ' 
         tsmHentaiExpansion.Name = "tsmHentaiExpansion"
-        tsmHentaiExpansion.Size = New Drawing.Size(182, WIN7DICFONTSIZE)
+        tsmHentaiExpansion.Size = New Drawing.Size(182, 22)
         tsmHentaiExpansion.Text = "拡大"
         ' 
         ' btBushuIndexTable

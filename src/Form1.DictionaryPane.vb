@@ -116,7 +116,7 @@ Partial Public Class Form1
 
             ' There are 80 slots per page. Slots past the last entry (intBushuYomiCount - 1) are
             ' skipped, so the final page can hold fewer characters.
-            For intBYIndex As Integer = 0 To 79
+            For intBYIndex As Integer = 0 To BY_CHARCOUNT - 1
 
                 If (intValue * BY_CHARCOUNT) + intBYIndex <= (intBushuYomiCount - 1) Then
 
@@ -192,7 +192,7 @@ Partial Public Class Form1
 
                 LBushu(intBKIndex).Name = "LBushu" & Convert.ToString(intBKIndex + 1)
                 LBushu(intBKIndex).Location = New System.Drawing.Point(10, 10)
-                LBushu(intBKIndex).Size = New System.Drawing.Size(DICFONTSIZE, 29)
+                LBushu(intBKIndex).Size = New System.Drawing.Size(30, 29)
                 LBushu(intBKIndex).TextAlign = System.Drawing.ContentAlignment.MiddleCenter
                 LBushu(intBKIndex).BackColor = Me.FlowLayoutPanel1.BackColor
                 LBushu(intBKIndex).BorderStyle = System.Windows.Forms.BorderStyle.None

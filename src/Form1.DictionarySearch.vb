@@ -202,7 +202,7 @@ Partial Public Class Form1
                 Dim numMax As Double
                 ' "/" is floating-point division here, so a partial page counts: 80 hits give 1
                 ' page, 81 give 2, and 161 give 3.
-                numMax = Math.Ceiling(intBushuYomiCount / 80)
+                numMax = Math.Ceiling(intBushuYomiCount / BY_CHARCOUNT)
                 Me.NumUpDown.Maximum = numMax
                 ' The page range is shown only when there is more than one page.
                 If numMax > 1 Then

@@ -261,11 +261,7 @@ Partial Public Class Form1
             LBushu(19) = LBushu20
             LBushu(20) = LBushu21
             LBushu(21) = LBushu22
-            ' The slot number here comes from WIN7DICFONTSIZE, not a literal. The pattern
-            ' LBushu(i) = LBushu(i + 1) holds only while that constant equals 22. If it has
-            ' another value, LBushu23 lands in a different slot, overwriting whichever label that
-            ' slot would otherwise hold or being overwritten by it, and index 22 stays empty.
-            LBushu(WIN7DICFONTSIZE) = LBushu23
+            LBushu(22) = LBushu23
             LBushu(23) = LBushu24
             LBushu(24) = LBushu25
             LBushu(25) = LBushu26
@@ -274,10 +270,7 @@ Partial Public Class Form1
             LBushu(28) = LBushu29
             LBushu(29) = LBushu30
 
-            ' DICFONTSIZE is used as the index, so this keeps the one-off pattern only while it
-            ' equals 30. Otherwise LBushu31 collides with another slot and index 30 holds no
-            ' label.
-            LBushu(DICFONTSIZE) = LBushu31
+            LBushu(30) = LBushu31
             LBushu(31) = LBushu32
             LBushu(32) = LBushu33
             LBushu(33) = LBushu34
@@ -289,10 +282,7 @@ Partial Public Class Form1
             LBushu(39) = LBushu40
             LBushu(40) = LBushu41
             LBushu(41) = LBushu42
-            ' WIN7MANFONTSIZE stands in for index 42 here. Any value other than 42 leaves slot 42
-            ' empty and puts LBushu43 on top of another label's slot, or lets a later line replace
-            ' it.
-            LBushu(WIN7MANFONTSIZE) = LBushu43
+            LBushu(42) = LBushu43
             LBushu(43) = LBushu44
             LBushu(44) = LBushu45
             LBushu(45) = LBushu46
@@ -301,9 +291,7 @@ Partial Public Class Form1
             LBushu(48) = LBushu49
             LBushu(49) = LBushu50
 
-            ' MANFONTSIZE is the index for LBushu51, which fits the sequence only when it is 50.
-            ' Changing that constant elsewhere silently reshuffles this array.
-            LBushu(MANFONTSIZE) = LBushu51
+            LBushu(50) = LBushu51
             LBushu(51) = LBushu52
             LBushu(52) = LBushu53
             LBushu(53) = LBushu54
@@ -334,10 +322,7 @@ Partial Public Class Form1
             LBushu(78) = LBushu79
             LBushu(79) = LBushu80
 
-            ' BY_CHARCOUNT indexes the slot for LBushu81, which matches the sequence only if it
-            ' equals 80. Code that walks LBushu by position would then find LBushu81 at 80 and no
-            ' gap.
-            LBushu(BY_CHARCOUNT) = LBushu81
+            LBushu(80) = LBushu81
             LBushu(81) = LBushu82
             LBushu(82) = LBushu83
             LBushu(83) = LBushu84
@@ -358,8 +343,6 @@ Partial Public Class Form1
             LBushu(98) = LBushu99
             LBushu(99) = LBushu100
 
-            ' Indices 100 to 214 are all literals, so the i + 1 pattern here does not depend on
-            ' any constant.
             LBushu(100) = LBushu101
             LBushu(101) = LBushu102
             LBushu(102) = LBushu103

@@ -671,7 +671,7 @@ Partial Public Class Form1
             lbNUMMax.Text = ""
             ' Results are paged 80 at a time, e.g. 161 matches give 3 pages and "1 - 3". Exactly
             ' 80 gives 1 page and leaves the range label blank.
-            Dim limit As Double = System.Math.Ceiling(intBushuYomiCount / 80)
+            Dim limit As Double = System.Math.Ceiling(intBushuYomiCount / BY_CHARCOUNT)
             With NumUpDown
                 ' Lowering Maximum below the current Value pulls Value down to Maximum, so the
                 ' page number stays in range.
