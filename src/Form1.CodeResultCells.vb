@@ -671,7 +671,7 @@ Partial Public Class Form1
     Private Function UnicodeToSP(ByVal intU As Integer) As String
         Try
             ' 上位と下位サロゲートを求める
-            Dim intH As Integer = CInt((intU - &H10000) \ &H400) + &HD800
+            Dim intH As Integer = (intU - &H10000) \ &H400 + &HD800
             ' Continuing the example, 0x10B9F Mod 0x400 = 0x39F, and 0x39F + 0xDC00 = 0xDF9F, so
             ' the pair is D842 DF9F.
             Dim intL As Integer = ((intU - &H10000) Mod &H400) + &HDC00

@@ -43,13 +43,13 @@ Partial Public Class Form1
             Dim intHS As Integer = Convert.ToInt32(HS, 16)
             Dim intLS As Integer = Convert.ToInt32(LS, 16)
 
-            Dim intOffset As Integer = Convert.ToInt32(&H10000)
-            Dim intShiftBias As Integer = Convert.ToInt32(&H400)
+            Dim intOffset As Integer = &H10000
+            Dim intShiftBias As Integer = &H400
 
             ' Inverse of UnicodeToLANBENEX: DB40 and DD00 give 10000 + 340 * 400 + 100 = E0100,
             ' returned as upper-case hex without leading zeros. Input that is not hex returns an
             ' empty string.
-            Return Convert.ToString(Convert.ToInt32(intOffset + (intHS - &HD800) * &H400 + (intLS - &HDC00)), 16).ToUpper
+            Return Convert.ToString(intOffset + (intHS - &HD800) * intShiftBias + (intLS - &HDC00), 16).ToUpper
         Catch ex As Exception
             Return ""
         End Try
@@ -525,7 +525,7 @@ Partial Public Class Form1
                             'GRとMJ番号に対応する文字が同じ
                         Else
                             '対象文字（LANBENEX）をGR文字に対応するものに変更
-                            strSelectChar = CType(LANBENEX.Substring(0, LANBENEX.IndexOf("_")), String)
+                            strSelectChar = LANBENEX.Substring(0, LANBENEX.IndexOf("_"))
                             UnicodeLANBENEXSearch5(strSelectChar)
                         End If
                     End If

@@ -483,7 +483,7 @@ Partial Public Class Form1
             ' This filters on dicKakusuu, the radical's stroke count stored as "_x_", with Like,
             ' so "_*_" takes every radical. The query is deferred, so each result.Count below
             ' enumerates arrayBushu again.
-            Dim result = (From dic In arrayBushu Where dic.dicKakusuu Like strKakusuu).[Select](Function(n) n)
+            Dim result = From dic In arrayBushu Where dic.dicKakusuu Like strKakusuu
             ' The seven bk arrays are parallel, so the same index always refers to the same entry.
             ' No match gives Count 0 and ReDim(-1), which leaves zero-length arrays.
             ReDim bkID(result.Count - 1)

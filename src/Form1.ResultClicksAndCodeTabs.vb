@@ -335,17 +335,13 @@ Partial Public Class Form1
                     ' becomes {&H00, &H4E}.
                     bx = New Byte() {Convert.ToByte(nL), Convert.ToByte(nH)}
                 Case 5, 6
-                    Dim h As Integer = Convert.ToInt32(&H10000)
-                    Dim l As Integer = Convert.ToInt32(&H400)
+                    Dim h As Integer = &H10000
+                    Dim l As Integer = &H400
                     ' Splits the offset above U+10000 into two ten-bit halves. For 2000B the
                     ' offset &H1000B gives x = &H40 and y = &H0B, so the pair is D840 DC0B and the
                     ' bytes are {&H40, &HD8, &H0B, &HDC}.
-                    Dim x As Integer = Convert.ToInt32(Math.Floor((CType((nUnicode - h), Double) / CType(l, Double))))
-                    Dim y As Integer = Convert.ToInt32((nUnicode - h) Mod l)
-                    Dim hHx As String = Convert.ToString(CType((x + &HD800), System.Int32), 16)
-                    Dim lHx As String = Convert.ToString(CType((y + &HDC00), System.Int32), 16)
-                    hHx = hHx.ToUpper
-                    lHx = lHx.ToUpper
+                    Dim x As Integer = Convert.ToInt32(Math.Floor((nUnicode - h) / l))
+                    Dim y As Integer = (nUnicode - h) Mod l
                     Dim nH As Integer = (x + &HD800) \ &H100
                     Dim nL As Integer = (x + &HD800) Mod &H100
                     Dim sH As Integer = (y + &HDC00) \ &H100

@@ -282,7 +282,7 @@ Partial Public Class Form1
             ' row, so 4E00 becomes *U+4E00_* and finds every row of that base.
             strUnicode = "*U+" + strUnicode + "_*"
             Dim query = From MJGJ In arrayMJGJ
-                        Where CBool(MJGJ.dicUnicode Like strUnicode)
+                        Where MJGJ.dicUnicode Like strUnicode
                         Order By MJGJ.dicLANBENEX
                         Select MJGJ
 
@@ -338,7 +338,7 @@ Partial Public Class Form1
             intSearchCount = 0
 
             Dim query = From MJGJ In arrayMJGJ
-                        Where CBool(MJGJ.dicMJ = strMJNumber)
+                        Where MJGJ.dicMJ = strMJNumber
                         Select MJGJ
             ReDim mjID(query.Count - 1)
             ReDim mjUnicode(query.Count - 1)
@@ -387,7 +387,7 @@ Partial Public Class Form1
 
             '戸籍統合文字番号
             Dim query = From MJGJ In arrayMJGJ
-                        Where CBool(MJGJ.dicKoseki Like strKosekiNumber)
+                        Where MJGJ.dicKoseki Like strKosekiNumber
                         Select MJGJ
             ReDim mjID(query.Count - 1)
             ReDim mjUnicode(query.Count - 1)
@@ -436,7 +436,7 @@ Partial Public Class Form1
 
             '住基ネット統合文字番号
             Dim query = From MJGJ In arrayMJGJ
-                        Where CBool(MJGJ.dicJuuki = strJuukiCode)
+                        Where MJGJ.dicJuuki = strJuukiCode
                         Select MJGJ
             ReDim mjID(query.Count - 1)
             ReDim mjUnicode(query.Count - 1)
@@ -479,7 +479,7 @@ Partial Public Class Form1
     Private Function MJNumberToUnicodeSearch(strMJNumber As String) As String
         Try
             Dim query = From MJGJ In arrayMJGJ
-                        Where CBool(MJGJ.dicMJ = strMJNumber)
+                        Where MJGJ.dicMJ = strMJNumber
                         Select MJGJ
             ' Every match is visited and the last one wins. dicLANBENEX is preferred and returned
             ' whole, while dicUCS loses its first two characters (U+4E00 becomes 4E00). No match
@@ -508,7 +508,7 @@ Partial Public Class Form1
             strS = strS.ToUpper() '大文字変換
             '住基ネット統合文字番号
             Dim query = From MJGJ In arrayMJGJ
-                        Where CBool(MJGJ.dicJuuki = strS)
+                        Where MJGJ.dicJuuki = strS
                         Select MJGJ
             ' Same last-match-wins choice as MJNumberToUnicodeSearch.
             Dim strUCS As String = ""
@@ -532,7 +532,7 @@ Partial Public Class Form1
         Try
             ' Exact match here, unlike the Like used by KosekiSearch5.
             Dim query = From MJGJ In arrayMJGJ
-                        Where CBool(MJGJ.dicKoseki = strS)
+                        Where MJGJ.dicKoseki = strS
                         Select MJGJ
             Dim strUCS As String = ""
             For Each mj As MJGJ In query
