@@ -87,7 +87,6 @@ Partial Public Class Form1
                     LL(i).ForeColor = System.Drawing.Color.Blue
                     ' This branch is reached only when mjUCS(i) or mjLANBENEX(i) is non-empty, so
                     ' strMJUnicode is never empty here.
-                    Dim strCodePoint As String = ""
                     Dim strMJUnicode As String = ""
                     If mjUCS(i) <> "" Then
                         ' Substring(2) strips the two-character prefix, so every non-empty mjUCS
@@ -98,8 +97,7 @@ Partial Public Class Form1
                             strMJUnicode = mjLANBENEX(i)
                         End If
                     End If
-                    strCodePoint = UnicodeToString(strMJUnicode)
-                    LL(i).Text = strCodePoint
+                    LL(i).Text = UnicodeToString(strMJUnicode)
                     FlowLayoutPanel1.Controls.Add(LL(i))
                 End If
 
@@ -198,7 +196,6 @@ Partial Public Class Form1
                     LL(i).Visible = False
                     LL(i).Font = New System.Drawing.Font(MJFont, intPoint, FontStyle.Regular)
                     LL(i).ForeColor = System.Drawing.Color.Blue
-                    Dim strCodePoint As String = ""
                     Dim strMJUnicode As String = ""
                     If mjUCS(i) <> "" Then
                         strMJUnicode = mjUCS(i).Substring(2)
@@ -207,8 +204,7 @@ Partial Public Class Form1
                             strMJUnicode = mjLANBENEX(i)
                         End If
                     End If
-                    strCodePoint = UnicodeToString(strMJUnicode)
-                    LL(i).Text = strCodePoint
+                    LL(i).Text = UnicodeToString(strMJUnicode)
                     FlowLayoutPanel1.Controls.Add(LL(i))
                 End If
 
@@ -297,7 +293,6 @@ Partial Public Class Form1
                     LL(i).Visible = False
                     LL(i).Font = New System.Drawing.Font(MJFont, intPoint, FontStyle.Regular)
                     LL(i).ForeColor = System.Drawing.Color.Blue
-                    Dim strCodePoint As String = ""
                     Dim strMJUnicode As String = ""
                     If mjUCS(i) <> "" Then
                         strMJUnicode = mjUCS(i).Substring(2)
@@ -306,8 +301,7 @@ Partial Public Class Form1
                             strMJUnicode = mjLANBENEX(i)
                         End If
                     End If
-                    strCodePoint = UnicodeToString(strMJUnicode)
-                    LL(i).Text = strCodePoint
+                    LL(i).Text = UnicodeToString(strMJUnicode)
                     FlowLayoutPanel1.Controls.Add(LL(i))
                 End If
 
@@ -397,7 +391,6 @@ Partial Public Class Form1
                     LL(i).Visible = False
                     LL(i).Font = New System.Drawing.Font(MJFont, intPoint, FontStyle.Regular)
                     LL(i).ForeColor = System.Drawing.Color.Blue
-                    Dim strCodePoint As String = ""
                     Dim strMJUnicode As String = ""
                     If mjUCS(i) <> "" Then
                         strMJUnicode = mjUCS(i).Substring(2)
@@ -406,8 +399,7 @@ Partial Public Class Form1
                             strMJUnicode = mjLANBENEX(i)
                         End If
                     End If
-                    strCodePoint = UnicodeToString(strMJUnicode)
-                    LL(i).Text = strCodePoint
+                    LL(i).Text = UnicodeToString(strMJUnicode)
                     FlowLayoutPanel1.Controls.Add(LL(i))
                 End If
 

@@ -42,9 +42,6 @@ Partial Public Class Form1
                     ' shown.
                     PBushuYomi(intBYIndex).Visible = False
 
-                    Dim strBushuYomiIndex As String = "000000" & Convert.ToString(1000 + intBYIndex)
-                    Dim strBushuYomiIndex5 As String = strBushuYomiIndex.Substring(strBushuYomiIndex.Length - 6)
-
                     PBushuYomi(intBYIndex).ImageLocation = MJNumberToPNG(bsMJ(intBYIndex))
                     PBushuYomi(intBYIndex).Font = New Font(MJFont, 20, FontStyle.Regular)
                     PBushuYomi(intBYIndex).ForeColor = Color.Black
@@ -146,7 +143,6 @@ Partial Public Class Form1
                     End If
 
 
-                    Dim strUnicode As String = ""
                     Dim strTempCode As String = ""
                     ' Here the UCS code wins when both are set, and its first two characters are
                     ' dropped. bsLANBENEX values are used whole. The click handler tries LANBENEX first.
@@ -155,9 +151,7 @@ Partial Public Class Form1
                     ElseIf bsLANBENEX(intValue * BY_CHARCOUNT + intBYIndex) <> "" Then
                         strTempCode = bsLANBENEX(intValue * BY_CHARCOUNT + intBYIndex)
                     End If
-                    strUnicode = UnicodeToString(strTempCode)
-
-                    LBushuYomi(intBYIndex).Text = strUnicode
+                    LBushuYomi(intBYIndex).Text = UnicodeToString(strTempCode)
 
 
                     FlowLayoutPanel2.Controls.Add(LBushuYomi(intBYIndex))  'flowLayoutPanel2への追加
@@ -247,11 +241,9 @@ Partial Public Class Form1
 
     Private Sub btKatakana_Click(sender As Object, e As EventArgs) Handles btKatakana.Click
         Try
-            Dim strTemp As String
             ' Passing LCID 1041 (Japanese) makes the katakana conversion independent of the
             ' current culture.
-            strTemp = StrConv(tbYomi.Text, VbStrConv.Katakana, 1041)
-            tbYomi.Text = strTemp
+            tbYomi.Text = StrConv(tbYomi.Text, VbStrConv.Katakana, 1041)
         Catch ex As Exception
             MessageBox.Show(ex.Message)
         End Try
@@ -259,10 +251,8 @@ Partial Public Class Form1
 
     Private Sub btHiragana_Click(sender As Object, e As EventArgs) Handles btHiragana.Click
         Try
-            Dim strTemp As String
             ' The same locale is passed for the hiragana conversion.
-            strTemp = StrConv(tbYomi.Text, VbStrConv.Hiragana, 1041)
-            tbYomi.Text = strTemp
+            tbYomi.Text = StrConv(tbYomi.Text, VbStrConv.Hiragana, 1041)
         Catch ex As Exception
             MessageBox.Show(ex.Message)
         End Try
@@ -303,9 +293,7 @@ Partial Public Class Form1
 
         Try
 
-            Dim strBushuKaku As String = "_*_"
-
-            BushuKakuSearch5(strBushuKaku)
+            BushuKakuSearch5("_*_")
 
             LBushuControl()
 
@@ -335,9 +323,7 @@ Partial Public Class Form1
             ' NumUpDown holds the 1-based page. Page 3 with LBushuYomi5 maps to entry 2 *
             ' BY_CHARCOUNT + 4.
             Dim intMjIndex As Integer = Convert.ToInt32(NumUpDown.Value - 1) * BY_CHARCOUNT + intBushuIndex
-            Dim strMJCode As String = bsMJ(intMjIndex)
-
-            strSelectMJ = strMJCode
+            strSelectMJ = bsMJ(intMjIndex)
 
             Dim strTempCode As String = ""
             If bsLANBENEX(intMjIndex) <> "" Then
@@ -625,8 +611,7 @@ Partial Public Class Form1
             Dim bytes As Byte() = System.Text.Encoding.Unicode.GetBytes(te)
             Dim strHigh As String = ""
             Dim strLow As String = ""
-            Dim moji() As String = New String(-1) {}
-            moji = New String(bytes.Length) {}
+            Dim moji() As String = New String(bytes.Length) {}
             Dim intValue As Integer = 0
 
             For intIndex As Integer = 0 To bytes.Length - 2 Step 2

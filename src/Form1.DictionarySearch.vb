@@ -35,8 +35,7 @@ Partial Public Class Form1
             ' q is deferred, so every Count() and the For Each below rerun the filter and sort.
             ' The arrays line up only while arrayBushuKakuYomi stays unchanged in between.
             Dim q = From n In arrayBushuKakuYomi Where n.dicBushu Like strBushu Order By n.dicIntSoukaku Select n
-            Dim intCount As Integer = q.Count
-            MessageBox.Show(intCount.ToString)
+            MessageBox.Show(q.Count.ToString)
 
             ' With no hits this is ReDim (0 To -1), which gives empty arrays. Min below then
             ' throws, and the Catch reports it.

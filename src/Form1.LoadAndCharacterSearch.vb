@@ -75,8 +75,7 @@ Partial Public Class Form1
                 With cmbSoukaku
                     ' Total stroke counts 0 to 70 for the selection list.
                     For i As Integer = 0 To 70
-                        Dim j As String = i.ToString
-                        .Items.Add(j)
+                        .Items.Add(i.ToString)
                     Next
                 End With
             End If
@@ -138,8 +137,6 @@ Partial Public Class Form1
 
             'OSの判定
             Dim osVer As System.Version = System.Environment.OSVersion.Version
-            Dim strDisplay As String = String.Format("メジャー バージョン : {0}, マイナー バージョン : {1}",
-                            osVer.Major, osVer.Minor)
 
             ' Windows 7 reports version 6.1; every other version gets the default sizes.
             If osVer.Major = 6 AndAlso osVer.Minor = 1 Then

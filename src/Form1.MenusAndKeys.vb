@@ -355,11 +355,8 @@ Partial Public Class Form1
             Dim MJ As String = mjMJ(i)
             If Not (MJ = "") Then
                 Dim data As New DataObject
-                Dim str As String
-
-                str = MJ
-                If str.Length > 0 Then
-                    data.SetData(DataFormats.Text, str)
+                If MJ.Length > 0 Then
+                    data.SetData(DataFormats.Text, MJ)
                 End If
 
                 ' Passing True asks the clipboard to keep the text after this application exits.

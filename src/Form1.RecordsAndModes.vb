@@ -186,7 +186,6 @@ Partial Public Class Form1
             LKana(intKanaIndex).BackColor = FlowLayoutPanel1.BackColor
             LKana(LKanaArrayIndex).BackColor = Color.LightGray
             intKanaIndex = LKanaArrayIndex
-            Dim strYomi As String = KanaIndex(LKanaArrayIndex)
             If KanaIndex(LKanaArrayIndex) <> "＊" Then
                 '読みが一つならば
             Else

@@ -43,8 +43,7 @@ Partial Public Class Form1
             Dim dec As Integer = &H10000 + (decH - &HD7FF - 1) * 1024 + (decL - &HDC00)
             ' Hex gives uppercase digits with no leading zeros, so a valid pair always yields five
             ' or six digits.
-            Dim hx As String = Hex(dec)
-            Return hx
+            Return Hex(dec)
         Catch ex As Exception
             Return ""
         End Try
@@ -190,9 +189,8 @@ Partial Public Class Form1
             End If
             If strPicedString <> "" Then
                 Dim data As New DataObject()
-                Dim text As String = strPicedString
-                If text.Length > 0 Then
-                    data.SetData(DataFormats.Text, text)
+                If strPicedString.Length > 0 Then
+                    data.SetData(DataFormats.Text, strPicedString)
                 End If
                 ' The clipboard must be set before the Paste below, which reads it back. Passing
                 ' True keeps the data on the clipboard after the application exits.
@@ -228,9 +226,8 @@ Partial Public Class Form1
             End If
             If strPicedString <> "" Then
                 Dim data As New DataObject()
-                Dim text As String = strPicedString
-                If text.Length > 0 Then
-                    data.SetData(DataFormats.Text, text)
+                If strPicedString.Length > 0 Then
+                    data.SetData(DataFormats.Text, strPicedString)
                 End If
                 Clipboard.SetDataObject(data, True)
                 MessageBox.Show("コピーしました。", "文字コピー")
@@ -255,9 +252,8 @@ Partial Public Class Form1
             End If
             If strPicedString <> "" Then
                 Dim data As New DataObject()
-                Dim text As String = strPicedString
-                If text.Length > 0 Then
-                    data.SetData(DataFormats.Text, text)
+                If strPicedString.Length > 0 Then
+                    data.SetData(DataFormats.Text, strPicedString)
                 End If
                 Clipboard.SetDataObject(data, True)
                 With tbLANBENEX
@@ -291,17 +287,14 @@ Partial Public Class Form1
                     bytData = UnicodeByteData(allMJ(j))
                     allChar += enc.GetString(bytData)
                 Next
-                Dim strLANBENEX As String = mjLANBENEX(i)
             ElseIf mjUCS(i) <> "" Then
                 bytData = UnicodeByteData(mjUCS(i).Substring(2))
                 allChar = enc.GetString(bytData)
-                Dim strUCS As String = mjUCS(i)
             End If
             If allChar <> "" Then
                 Dim data As New DataObject()
-                Dim text As String = allChar
-                If text.Length > 0 Then
-                    data.SetData(DataFormats.Text, text)
+                If allChar.Length > 0 Then
+                    data.SetData(DataFormats.Text, allChar)
                 End If
                 Clipboard.SetDataObject(data, True)
                 tbLANBENEX.Select()
@@ -398,7 +391,6 @@ Partial Public Class Form1
         Try
             Dim strPNGLink As String = "https://moji.or.jp/mojikibansearch/img/MJ/"
             Dim strMJCode As String = strMJ.Substring(strMJ.Length - 6, 6)
-            Dim zeroString As String = "0" & strMJ.Substring(strMJ.Length - 5, 2) & "000"
             'http://moji.or.jp/mojikibansearch/img/MJ/MJ009227.png
             strPNGLink += MJ + strMJCode + ".png"
             Return strPNGLink
@@ -437,9 +429,8 @@ Partial Public Class Form1
             ' form as "4E00_E0100".
             strW = strW.Replace(" ", "_")
             strSelectUnicode = strW
-            Dim chk As Boolean = Unicode09AFCheck(strW)
-            If chk = False Then
-                Dim rd As DialogResult = MessageBox.Show("UCSコードの指定に誤りがあります。", "UCSコード", MessageBoxButtons.OK, MessageBoxIcon.Information, MessageBoxDefaultButton.Button1)
+            If Unicode09AFCheck(strW) = False Then
+                MessageBox.Show("UCSコードの指定に誤りがあります。", "UCSコード", MessageBoxButtons.OK, MessageBoxIcon.Information, MessageBoxDefaultButton.Button1)
                 tbUnicode.Select()
                 Return
             End If
@@ -472,12 +463,10 @@ Partial Public Class Form1
                     Case 4
                         If strS.Length = 10 Then
                             BaseS = strS.Substring(0, 4)
-                            Dim variantS As String = strS.Substring(5, 5)
                         End If
                     Case 5
                         If strS.Length = 11 Then
                             BaseS = strS.Substring(0, 5)
-                            Dim variantS As String = strS.Substring(6, 5)
                         End If
                 End Select
             Else
@@ -511,7 +500,7 @@ Partial Public Class Form1
             Else
                 MJSearch5(strW)
                 If intSearchCount = 0 Then
-                    Dim r As DialogResult = MessageBox.Show("該当なし", "IVS検索")
+                    MessageBox.Show("該当なし", "IVS検索")
                 Else
                     LBControlCreate5MJ(intSearchCount)
                 End If
@@ -539,9 +528,8 @@ Partial Public Class Form1
             Dim strW As String = tbJuuki.Text
             strW = strW.Trim(Convert.ToChar(" "))
             strW = strW.ToUpper
-            Dim chk As Boolean = Juuki09AFCheck(strW)
-            If chk = False Then
-                Dim rd As DialogResult = MessageBox.Show("住基コードの指定に誤りがあります。", "住基コード", MessageBoxButtons.OK, MessageBoxIcon.Information, MessageBoxDefaultButton.Button1)
+            If Juuki09AFCheck(strW) = False Then
+                MessageBox.Show("住基コードの指定に誤りがあります。", "住基コード", MessageBoxButtons.OK, MessageBoxIcon.Information, MessageBoxDefaultButton.Button1)
                 tbJuuki.Select()
                 Return
             End If
@@ -554,7 +542,7 @@ Partial Public Class Form1
             Else
                 JuukiSearch5("J+" & strW)
                 If intSearchCount = 0 Then
-                    Dim r As DialogResult = MessageBox.Show("該当なし", "IVS検索")
+                    MessageBox.Show("該当なし", "IVS検索")
                 Else
                     LBControlCreate5Juuki(intSearchCount)
                 End If
@@ -572,9 +560,8 @@ Partial Public Class Form1
         Try
             Dim strW As String = tbKoseki.Text
             strW = strW.Trim(Convert.ToChar(" "))
-            Dim chk As Boolean = MJKosekiCheck(strW)
-            If chk = False Then
-                Dim rd As DialogResult = MessageBox.Show("戸籍番号の指定に誤りがあります。", "戸籍番号", MessageBoxButtons.OK, MessageBoxIcon.Information, MessageBoxDefaultButton.Button1)
+            If MJKosekiCheck(strW) = False Then
+                MessageBox.Show("戸籍番号の指定に誤りがあります。", "戸籍番号", MessageBoxButtons.OK, MessageBoxIcon.Information, MessageBoxDefaultButton.Button1)
                 tbKoseki.Select()
                 Return
             End If
@@ -585,7 +572,7 @@ Partial Public Class Form1
             Else
                 KosekiSearch5(strW)
                 If intSearchCount = 0 Then
-                    Dim r As DialogResult = MessageBox.Show("該当なし", "IVS検索")
+                    MessageBox.Show("該当なし", "IVS検索")
                 Else
                     LBControlCreate5Koseki(intSearchCount)
                 End If

@@ -39,9 +39,8 @@ Public Class frmFontChar
                 Dim dataObject As DataObject = New DataObject()
 
                 'コピー文字のセット
-                Dim strSetData As String = strChar
-                If strSetData.Length > 0 Then
-                    dataObject.SetData(DataFormats.Text, strSetData)
+                If strChar.Length > 0 Then
+                    dataObject.SetData(DataFormats.Text, strChar)
                 End If
 
                 'コピー実行
