@@ -175,7 +175,7 @@ Partial Public Class Form1
                 If bsUCS(intBushuYomiCount) <> "" Then
                     UnicodeToChar(bsUCS(intBushuYomiCount).Substring(2))
                 ElseIf bsLANBENEX(intBushuYomiCount) <> "" Then
-                    Dim tID As Encoding = System.Text.Encoding.Unicode
+                    Dim enc As Encoding = System.Text.Encoding.Unicode
                     Dim byte読みID() As Byte
                     Dim str読み As String = ""
                     ' The LANBENEX field holds underscore-separated codes. Each code becomes bytes that
@@ -183,7 +183,7 @@ Partial Public Class Form1
                     Dim str読みID() As String = bsLANBENEX(intBushuYomiCount).Split(Convert.ToChar("_"))
                     For i読み As Integer = 0 To str読みID.Length - 1
                         byte読みID = UnicodeByteData(str読みID(i読み))
-                        str読み = str読み & tID.GetString(byte読みID)
+                        str読み = str読み & enc.GetString(byte読みID)
                     Next
                 End If
                 intBushuYomiCount += 1
@@ -224,14 +224,14 @@ Partial Public Class Form1
     ''' </summary>
     Private Sub btRoma_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles btRoma.Click
         Try
-            Dim tID As Encoding = System.Text.Encoding.Unicode
+            Dim enc As Encoding = System.Text.Encoding.Unicode
             Dim strVar As String = Me.tbRoma.Text
             Dim byte漢() As Byte
             Dim str漢 As String = ""
             Dim str漢If() As String = strVar.Split(Convert.ToChar(","))
             For i漢 As Integer = 0 To str漢If.Length - 1
                 byte漢 = UnicodeByteData(str漢If(i漢))
-                str漢 = str漢 & tID.GetString(byte漢)
+                str漢 = str漢 & enc.GetString(byte漢)
             Next
             Me.tbKaten.Text = str漢
 

@@ -296,7 +296,7 @@ Partial Public Class Form1
                 Dim strBushuKaku As String = "_" & strS(7) & "_" & strS(8) & "_" & strS(9) & "_" & strS(10) & "_"
                 ' A "・"-separated list becomes underscore-separated tokens, so "A・B" ends up as
                 ' "_A_B_".
-                Dim strDoKakariPart As String = strS(12).Replace("・", "_")
+                Dim strYomi As String = strS(12).Replace("・", "_")
 
                 'GJ, MJU
                 Dim intSoukaku As Integer = 0
@@ -313,7 +313,7 @@ Partial Public Class Form1
                 'GJ, MJU, Kana, LANBENEX
                 arrayBushuKakuYomi(index) = New BushuKakuYomi(strS(0), strS(1), strS(2), strS(3),
                                                               strBushuKaku, "_" & strS(11) & "_",
-                                                              "_" & strDoKakariPart & "_",
+                                                              "_" & strYomi & "_",
                                                               intSoukaku)
                 index += 1
             Next
@@ -340,7 +340,7 @@ Partial Public Class Form1
 
                 '部首画カラムの処理
                 Dim strBushuKaku As String = "_" & strS(7) & "_" & strS(8) & "_" & strS(9) & "_" & strS(10) & "_"
-                Dim strDoKakariPart As String = strS(12).Replace("・", "_")
+                Dim strYomi As String = strS(12).Replace("・", "_")
 
                 'GJ, MJU
                 Dim intSoukaku As Integer = 0
@@ -355,7 +355,7 @@ Partial Public Class Form1
                 'GJ, MJU, Kana, LANBENEX
                 arrayBushuKakuYomi(index) = New BushuKakuYomi(strS(0), strS(1), strS(2), strS(3),
                                                               strBushuKaku, "_" & strS(11) & "_",
-                                                              "_" & strDoKakariPart & "_",
+                                                              "_" & strYomi & "_",
                                                               intSoukaku)
                 index += 1
             Next
@@ -379,7 +379,7 @@ Partial Public Class Form1
 
                 '部首画カラムの処理
                 Dim strBushuKaku As String = "_" & strS(7) & "_" & strS(8) & "_" & strS(9) & "_" & strS(10) & "_"
-                Dim strDoKakariPart As String = strS(12).Replace("・", "_")
+                Dim strYomi As String = strS(12).Replace("・", "_")
 
                 'GJ, MJU
                 Dim intSoukaku As Integer = 0
@@ -394,7 +394,7 @@ Partial Public Class Form1
                 'GJ, MJU, Kana, LANBENEX
                 arrayBushuKakuYomi(index) = New BushuKakuYomi(strS(0), strS(1), strS(2), strS(3),
                                                               strBushuKaku, "_" & strS(11) & "_",
-                                                              "_" & strDoKakariPart & "_",
+                                                              "_" & strYomi & "_",
                                                               intSoukaku)
                 index += 1
             Next
@@ -420,7 +420,7 @@ Partial Public Class Form1
 
                 '部首画カラムの処理
                 Dim strBushuKaku As String = "_" & strS(7) & "_" & strS(8) & "_" & strS(9) & "_" & strS(10) & "_"
-                Dim strDoKakariPart As String = strS(12).Replace("・", "_")
+                Dim strYomi As String = strS(12).Replace("・", "_")
 
                 'GJ, MJU
                 Dim intSoukaku As Integer = 0
@@ -435,7 +435,7 @@ Partial Public Class Form1
                 'GJ, MJU, Kana, LANBENEX
                 arrayBushuKakuYomi(index) = New BushuKakuYomi(strS(0), strS(1), strS(2), strS(3),
                                                               strBushuKaku, "_" & strS(11) & "_",
-                                                              "_" & strDoKakariPart & "_",
+                                                              "_" & strYomi & "_",
                                                               intSoukaku)
                 index += 1
             Next
@@ -459,7 +459,7 @@ Partial Public Class Form1
 
                 '部首画カラムの処理
                 Dim strBushuKaku As String = "_" & strS(7) & "_" & strS(8) & "_" & strS(9) & "_" & strS(10) & "_"
-                Dim strDoKakariPart As String = strS(12).Replace("・", "_")
+                Dim strYomi As String = strS(12).Replace("・", "_")
 
                 'GJ, MJU
                 Dim intSoukaku As Integer = 0
@@ -474,7 +474,7 @@ Partial Public Class Form1
                 'GJ, MJU, Kana, LANBENEX
                 arrayBushuKakuYomi(index) = New BushuKakuYomi(strS(0), strS(1), strS(2), strS(3),
                                                               strBushuKaku, "_" & strS(11) & "_",
-                                                              "_" & strDoKakariPart & "_",
+                                                              "_" & strYomi & "_",
                                                               intSoukaku)
                 index += 1
             Next
@@ -630,7 +630,7 @@ Partial Public Class Form1
             Dim intPos As Integer = 0
             Dim strChar As String = ""
             Dim strLANBENEXPart As String = ""
-            Dim strBigEndianBytes As String = ""
+            Dim strUCSPart As String = ""
             Dim strLANBENEXChar As String = ""
 
             Dim encBE As Encoding = Encoding.BigEndianUnicode
@@ -660,7 +660,7 @@ Partial Public Class Form1
                             .Select(intPos - 3, 1)
                             strChar = .SelectedText
 
-                            strBigEndianBytes = Text2CodeBytes(strChar, encBE)
+                            strUCSPart = Text2CodeBytes(strChar, encBE)
 
                             ' The base character is itself a surrogate pair when its low half also
                             ' gives FFFD. In that case the two chars before the selector are
@@ -669,8 +669,8 @@ Partial Public Class Form1
                                 .Select(intPos - 4, 2)
                                 strChar = .SelectedText
 
-                                strBigEndianBytes = Text2CodeBytes(strChar, encBE)
-                                strBigEndianBytes = SPair2Unicode(strBigEndianBytes)
+                                strUCSPart = Text2CodeBytes(strChar, encBE)
+                                strUCSPart = SPair2Unicode(strUCSPart)
                             End If
                         Else
 
@@ -679,8 +679,8 @@ Partial Public Class Form1
                             .Select(intPos - 2, 2)
                             strChar = .SelectedText
 
-                            strBigEndianBytes = Text2CodeBytes(strChar, encBE)
-                            strBigEndianBytes = SPair2Unicode(strBigEndianBytes)
+                            strUCSPart = Text2CodeBytes(strChar, encBE)
+                            strUCSPart = SPair2Unicode(strUCSPart)
 
                         End If
 
@@ -688,7 +688,7 @@ Partial Public Class Form1
                     Else
                         .Select(intPos - 1, 1)
                         strChar = .SelectedText
-                        strBigEndianBytes = Text2CodeBytes(strChar, encBE)
+                        strUCSPart = Text2CodeBytes(strChar, encBE)
                     End If
                 Else
                     If .Text.Length = 0 Then
@@ -704,7 +704,7 @@ Partial Public Class Form1
 
                     tbLANBENEX.Select()
                     ' An empty result tells the caller to skip the search.
-                    strBigEndianBytes = ""
+                    strUCSPart = ""
                 End If
 
                 ' Puts the cursor back where it was, undoing the selections made while reading the
@@ -713,7 +713,7 @@ Partial Public Class Form1
                 .Select(intPos, 0)
             End With
 
-            strSelectUCS = strBigEndianBytes
+            strSelectUCS = strUCSPart
             strSelectLANBENEX = strLANBENEXPart
 
             If strSelectLANBENEX = "" Then
@@ -726,7 +726,7 @@ Partial Public Class Form1
 
             ' Only the base code is returned; the selector reaches the search through
             ' strSelectLANBENEX.
-            Return strBigEndianBytes
+            Return strUCSPart
         Catch ex As Exception
             Return ""
         End Try

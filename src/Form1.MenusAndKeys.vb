@@ -175,13 +175,13 @@ Partial Public Class Form1
                         Call UnicodeLANBENEXSearch5(strUCS)
                         ' IVS欠番変換の処理
                         If intSearchCount = 1 Then
-                            Dim strMJMJ As String = mjUCS(0)   ' 照会元がUCS
+                            Dim strUCSMJ As String = mjUCS(0)   ' 照会元がUCS
                             Dim strIVSMJ As String = mjLANBENEX(0)  ' 今回の一致がIVS
                             If strIVSMJ <> "" Then
                                 ' An LANBENEX field with no "_" makes IndexOf return -1, and
                                 ' Substring(0, -1) throws. The outer Catch then reports it and no
                                 ' list is built.
-                                If strMJMJ.Substring(2) <> strIVSMJ.Substring(0, strIVSMJ.IndexOf("_")) Then
+                                If strUCSMJ.Substring(2) <> strIVSMJ.Substring(0, strIVSMJ.IndexOf("_")) Then
                                     strUCS = strIVSMJ.Substring(0, strIVSMJ.IndexOf("_"))
                                     Call UnicodeLANBENEXSearch5(strUCS)
                                 End If
@@ -352,11 +352,11 @@ Partial Public Class Form1
 
     Private Sub LANBENEX_MJCopy(i As Integer, copy As Boolean)
         Try
-            Dim MJ As String = mjMJ(i)
-            If Not (MJ = "") Then
+            Dim strMJ As String = mjMJ(i)
+            If Not (strMJ = "") Then
                 Dim data As New DataObject
-                If MJ.Length > 0 Then
-                    data.SetData(DataFormats.Text, MJ)
+                If strMJ.Length > 0 Then
+                    data.SetData(DataFormats.Text, strMJ)
                 End If
 
                 ' Passing True asks the clipboard to keep the text after this application exits.

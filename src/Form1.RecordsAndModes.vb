@@ -16,12 +16,12 @@ Partial Public Class Form1
         Public dicBushu As String
         Public dicBushuMei As String
         Public dicBushuKakusuu As String
-        Public Sub New(id As String, kakusuu As String, unicode As String, bushu As String, bushuumei As String, bushukakusuu As String)
+        Public Sub New(id As String, kakusuu As String, unicode As String, bushu As String, bushumei As String, bushukakusuu As String)
             dicID = id
             dicKakusuu = kakusuu
             dicUnicode = unicode
             dicBushu = bushu
-            dicBushuMei = bushuumei
+            dicBushuMei = bushumei
             dicBushuKakusuu = bushukakusuu
         End Sub
     End Class
@@ -58,13 +58,13 @@ Partial Public Class Form1
         Public dicOnka As String
         Public dicKoseki As String
         Public dicGaku As String
-        Public Sub New(id As String, mj As String, charname As String, unicode As String, moji As String, mojiunicoce As String, onka As String, koseki As String, gaku As String)
+        Public Sub New(id As String, mj As String, charname As String, unicode As String, moji As String, mojiunicode As String, onka As String, koseki As String, gaku As String)
             dicID = id
             dicMJ = mj
             dicCharName = charname
             dicUnicode = unicode
             dicMoji = moji
-            dicMojiUnicode = mojiunicoce
+            dicMojiUnicode = mojiunicode
             dicOnka = onka
             dicKoseki = koseki
             dicGaku = gaku
@@ -173,7 +173,7 @@ Partial Public Class Form1
     ''' Only the labels whose cells hold a letter are wired up; the numbers left out (12, 15, 23,
     ''' 24, 34, 37, 45) are exactly the "＊" positions in the table built by Kana50TableCreate.
     ''' </summary>
-    Private Sub LabeLKana_Click(sender As Object, e As EventArgs) Handles LKana1.Click, LKana2.Click, LKana3.Click, LKana4.Click, LKana5.Click, LKana6.Click, LKana7.Click, LKana8.Click, LKana9.Click, LKana10.Click, LKana11.Click, LKana13.Click, LKana14.Click, LKana16.Click, LKana17.Click, LKana18.Click, LKana19.Click, LKana20.Click, LKana21.Click, LKana22.Click, LKana25.Click, LKana26.Click, LKana27.Click, LKana28.Click, LKana29.Click, LKana30.Click, LKana31.Click, LKana32.Click, LKana33.Click, LKana35.Click, LKana36.Click, LKana38.Click, LKana39.Click, LKana40.Click, LKana41.Click, LKana42.Click, LKana43.Click, LKana44.Click, LKana46.Click, LKana47.Click, LKana48.Click, LKana49.Click, LKana50.Click, LKana51.Click, LKana52.Click, LKana53.Click, LKana54.Click, LKana55.Click
+    Private Sub LabelKana_Click(sender As Object, e As EventArgs) Handles LKana1.Click, LKana2.Click, LKana3.Click, LKana4.Click, LKana5.Click, LKana6.Click, LKana7.Click, LKana8.Click, LKana9.Click, LKana10.Click, LKana11.Click, LKana13.Click, LKana14.Click, LKana16.Click, LKana17.Click, LKana18.Click, LKana19.Click, LKana20.Click, LKana21.Click, LKana22.Click, LKana25.Click, LKana26.Click, LKana27.Click, LKana28.Click, LKana29.Click, LKana30.Click, LKana31.Click, LKana32.Click, LKana33.Click, LKana35.Click, LKana36.Click, LKana38.Click, LKana39.Click, LKana40.Click, LKana41.Click, LKana42.Click, LKana43.Click, LKana44.Click, LKana46.Click, LKana47.Click, LKana48.Click, LKana49.Click, LKana50.Click, LKana51.Click, LKana52.Click, LKana53.Click, LKana54.Click, LKana55.Click
         Dim strLabelName As String
         Dim LKanaArrayIndex As Integer
 
@@ -364,14 +364,14 @@ Partial Public Class Form1
     End Sub
 
     Private Sub btFormat_Click(sender As Object, e As EventArgs) Handles btFormat.Click
-        Dim unicode As String = "MJ000001"
+        Dim strMJ As String = "MJ000001"
         Dim ucs As String = "U+8888"
         Dim outText As String
 
         Try
             ' Left-aligned padding keeps the columns fixed: the MJ number fills 20 characters and
             ' the UCS value 10, e.g. "MJ000001" is followed by 12 spaces before "UCS: ".
-            outText = String.Format("{0,-20}", unicode) & "UCS: " & String.Format("{0,-10}", ucs)
+            outText = String.Format("{0,-20}", strMJ) & "UCS: " & String.Format("{0,-10}", ucs)
             lbCharInfo.Text = outText
         Catch ex As Exception
             MessageBox.Show(ex.Message)
@@ -417,15 +417,15 @@ Partial Public Class Form1
     Private Sub tsmLANBENEXExpansion_Click(sender As Object, e As EventArgs) Handles tsmLANBENEXExpansion.Click
         Dim Control As System.Windows.Forms.Control
         Dim strControlName As String
-        Dim LHentaiArrayIndex As Integer
+        Dim intAryIndex As Integer
 
         Try
             Control = ContextMenuStrip2.SourceControl
             strControlName = Control.Name
             ' Labels under ContextMenuStrip2 have a seven-character prefix, one more than the
             ' ContextMenuStrip5 labels.
-            LHentaiArrayIndex = System.Convert.ToInt32(strControlName.Substring(7, strControlName.Length - 7)) - 1
-            LANBENEXExpansion(LHentaiArrayIndex)
+            intAryIndex = System.Convert.ToInt32(strControlName.Substring(7, strControlName.Length - 7)) - 1
+            LANBENEXExpansion(intAryIndex)
             ' blFontChar keeps Show from being called a second time; Activate still brings the
             ' window forward on every click.
             If blFontChar = False Then

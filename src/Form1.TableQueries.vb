@@ -18,7 +18,7 @@ Partial Public Class Form1
             Dim HPair As String = ""    '二文字高位
             Dim strSelect As String = ""    '二文字の文字
 
-            Dim ms As System.Text.Encoding = System.Text.Encoding.BigEndianUnicode
+            Dim encBE As System.Text.Encoding = System.Text.Encoding.BigEndianUnicode
 
             With tbIVD
                 intTmpClick = .SelectionStart
@@ -43,15 +43,15 @@ Partial Public Class Form1
                     ' A lone surrogate does not encode on its own, so FFFD means the caret sits
                     ' after the low half of a pair and the two units before it must be read
                     ' together.
-                    If Text2CodeBytes(tmp1, ms) = "FFFD" Then '文字化け
+                    If Text2CodeBytes(tmp1, encBE) = "FFFD" Then '文字化け
                         .Select(intTmpClick - 2, 2)
                         HLSPair = .SelectedText '二文字取得
 
                         ' Selectors U+E0100 to U+E01EF all have the high surrogate DB40, so a pair
                         ' starting with DB40 is a variation selector and the base character lies
                         ' before it.
-                        If (Text2CodeBytes(HLSPair, ms)).IndexOf("DB40") = 0 Then
-                            strSelect = Text2CodeBytes(HLSPair, ms)
+                        If (Text2CodeBytes(HLSPair, encBE)).IndexOf("DB40") = 0 Then
+                            strSelect = Text2CodeBytes(HLSPair, encBE)
                             strSelect = SPair2Unicode(strSelect)
 
                             ' Example: U+20BB7 followed by U+E0100 is D842 DFB7 DB40 DD00 with the
@@ -61,11 +61,11 @@ Partial Public Class Form1
                             strTmp1 = .SelectedText
                             ' If the unit before the selector is a BMP character, this value is
                             ' the result and the branch below is skipped.
-                            HPair = Text2CodeBytes(strTmp1, ms)
-                            If Text2CodeBytes(strTmp1, ms) = "FFFD" Then
+                            HPair = Text2CodeBytes(strTmp1, encBE)
+                            If Text2CodeBytes(strTmp1, encBE) = "FFFD" Then
                                 .Select(intTmpClick - 4, 2)
                                 strTmp1 = .SelectedText
-                                HPair = Text2CodeBytes(strTmp1, ms)
+                                HPair = Text2CodeBytes(strTmp1, encBE)
                                 HPair = SPair2Unicode(HPair)
                             End If
                         Else
@@ -73,13 +73,13 @@ Partial Public Class Form1
                             ' character, and no selector is recorded.
                             .Select(intTmpClick - 2, 2)
                             strTmp1 = .SelectedText
-                            HPair = Text2CodeBytes(strTmp1, ms)
+                            HPair = Text2CodeBytes(strTmp1, encBE)
                             HPair = SPair2Unicode(HPair)
                         End If
                     Else
                         .Select(intTmpClick - 1, 1)
                         strTmp1 = .SelectedText
-                        HPair = Text2CodeBytes(strTmp1, ms)
+                        HPair = Text2CodeBytes(strTmp1, encBE)
                     End If
                 End If
 
@@ -121,7 +121,7 @@ Partial Public Class Form1
             Dim HPair As String = ""    '二文字高位
             Dim strSelect As String = ""    '二文字の文字
 
-            Dim ms As System.Text.Encoding = System.Text.Encoding.BigEndianUnicode
+            Dim encBE As System.Text.Encoding = System.Text.Encoding.BigEndianUnicode
 
             With tbKana
                 intTmpClick = .SelectionStart
@@ -143,33 +143,33 @@ Partial Public Class Form1
                     .Select(intTmpClick - 1, 1)
                     tmp1 = .SelectedText    '一字取得
 
-                    If Text2CodeBytes(tmp1, ms) = "FFFD" Then '文字化け
+                    If Text2CodeBytes(tmp1, encBE) = "FFFD" Then '文字化け
                         .Select(intTmpClick - 2, 2)
                         HLSPair = .SelectedText '二文字取得
 
-                        If (Text2CodeBytes(HLSPair, ms)).IndexOf("DB40") = 0 Then
-                            strSelect = Text2CodeBytes(HLSPair, ms)
+                        If (Text2CodeBytes(HLSPair, encBE)).IndexOf("DB40") = 0 Then
+                            strSelect = Text2CodeBytes(HLSPair, encBE)
                             strSelect = SPair2Unicode(strSelect)
 
                             .Select(intTmpClick - 3, 1)
                             strTmp1 = .SelectedText
-                            HPair = Text2CodeBytes(strTmp1, ms)
-                            If Text2CodeBytes(strTmp1, ms) = "FFFD" Then
+                            HPair = Text2CodeBytes(strTmp1, encBE)
+                            If Text2CodeBytes(strTmp1, encBE) = "FFFD" Then
                                 .Select(intTmpClick - 4, 2)
                                 strTmp1 = .SelectedText
-                                HPair = Text2CodeBytes(strTmp1, ms)
+                                HPair = Text2CodeBytes(strTmp1, encBE)
                                 HPair = SPair2Unicode(HPair)
                             End If
                         Else
                             .Select(intTmpClick - 2, 2)
                             strTmp1 = .SelectedText
-                            HPair = Text2CodeBytes(strTmp1, ms)
+                            HPair = Text2CodeBytes(strTmp1, encBE)
                             HPair = SPair2Unicode(HPair)
                         End If
                     Else
                         .Select(intTmpClick - 1, 1)
                         strTmp1 = .SelectedText
-                        HPair = Text2CodeBytes(strTmp1, ms)
+                        HPair = Text2CodeBytes(strTmp1, encBE)
                     End If
                 End If
 

@@ -63,10 +63,10 @@ Public Class frmFontChar
     ''' </summary>
     Private Sub tsmMJNumberCopy_Click(sender As Object, e As EventArgs) Handles tsmMJNumberCopy.Click
         Try
-            Dim MJ As String = Me.Text
-            If Not (MJ = "") Then
+            Dim strMJ As String = Me.Text
+            If Not (strMJ = "") Then
                 Dim data As New DataObject
-                data.SetData(DataFormats.Text, MJ)
+                data.SetData(DataFormats.Text, strMJ)
                 Clipboard.SetDataObject(data, True)
                 MessageBox.Show("コピーしました。", "MJ番号 コピー")
             Else
