@@ -176,14 +176,14 @@ Partial Public Class Form1
                     UnicodeToChar(bsUCS(intBushuYomiCount).Substring(2))
                 ElseIf bsLANBENEX(intBushuYomiCount) <> "" Then
                     Dim enc As Encoding = System.Text.Encoding.Unicode
-                    Dim byte読みID() As Byte
-                    Dim str読み As String = ""
+                    Dim bytes() As Byte
+                    Dim strResult As String = ""
                     ' The LANBENEX field holds underscore-separated codes. Each code becomes bytes that
                     ' are read as UTF-16LE and then joined.
-                    Dim str読みID() As String = bsLANBENEX(intBushuYomiCount).Split(Convert.ToChar("_"))
-                    For i読み As Integer = 0 To str読みID.Length - 1
-                        byte読みID = UnicodeByteData(str読みID(i読み))
-                        str読み = str読み & enc.GetString(byte読みID)
+                    Dim strCodes() As String = bsLANBENEX(intBushuYomiCount).Split(Convert.ToChar("_"))
+                    For k As Integer = 0 To strCodes.Length - 1
+                        bytes = UnicodeByteData(strCodes(k))
+                        strResult = strResult & enc.GetString(bytes)
                     Next
                 End If
                 intBushuYomiCount += 1

@@ -646,14 +646,14 @@ Partial Public Class Form1
                     UnicodeToChar(bsUCS(intBushuYomiCount).Substring(2))
                 ElseIf bsLANBENEX(intBushuYomiCount) <> "" Then
                     'ucsに直接UCS文字をchrWする感じ
-                    Dim pU As Encoding = Encoding.Unicode
+                    Dim enc As Encoding = Encoding.Unicode
                     Dim bytes() As Byte
                     Dim strResult As String = ""
-                    'gb()の下に全部格納し改行
-                    Dim gb() As String = bsLANBENEX(intBushuYomiCount).Split(Convert.ToChar("_"))
-                    For i = 0 To gb.Length - 1
-                        bytes = UnicodeByteData(gb(i))
-                        strResult &= pU.GetString(bytes)
+                    'strCodes()の下に全部格納し改行
+                    Dim strCodes() As String = bsLANBENEX(intBushuYomiCount).Split(Convert.ToChar("_"))
+                    For i = 0 To strCodes.Length - 1
+                        bytes = UnicodeByteData(strCodes(i))
+                        strResult &= enc.GetString(bytes)
                     Next
                 End If
                 intBushuYomiCount += 1

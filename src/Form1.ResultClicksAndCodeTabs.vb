@@ -179,18 +179,18 @@ Partial Public Class Form1
     Private Sub CopyFromTextBox_UCS(ByVal i As Integer, ByVal copy As Boolean)
         Try
             Dim enc As System.Text.Encoding = System.Text.Encoding.Unicode
-            Dim strPicedString As String = ""
+            Dim strPickedString As String = ""
             Dim bytData() As Byte
             If mjUCS(i) <> "" Then
                 bytData = UnicodeByteData(mjUCS(i).Substring(2, mjUCS(i).Length - 2))
-                strPicedString = enc.GetString(bytData)
+                strPickedString = enc.GetString(bytData)
             Else
-                strPicedString = ""
+                strPickedString = ""
             End If
-            If strPicedString <> "" Then
+            If strPickedString <> "" Then
                 Dim data As New DataObject()
-                If strPicedString.Length > 0 Then
-                    data.SetData(DataFormats.Text, strPicedString)
+                If strPickedString.Length > 0 Then
+                    data.SetData(DataFormats.Text, strPickedString)
                 End If
                 ' The clipboard must be set before the Paste below, which reads it back. Passing
                 ' True keeps the data on the clipboard after the application exits.
@@ -216,18 +216,18 @@ Partial Public Class Form1
     Private Sub CopyFromTextBox_PUP(ByVal i As Integer)
         Try
             Dim enc As System.Text.Encoding = System.Text.Encoding.Unicode
-            Dim strPicedString As String = ""
+            Dim strPickedString As String = ""
             Dim bytData() As Byte
             If mjMapPUP(i) <> "" Then
                 bytData = UnicodeByteData(mjMapPUP(i).Substring(2, mjMapPUP(i).Length - 2))
-                strPicedString = enc.GetString(bytData)
+                strPickedString = enc.GetString(bytData)
             Else
-                strPicedString = ""
+                strPickedString = ""
             End If
-            If strPicedString <> "" Then
+            If strPickedString <> "" Then
                 Dim data As New DataObject()
-                If strPicedString.Length > 0 Then
-                    data.SetData(DataFormats.Text, strPicedString)
+                If strPickedString.Length > 0 Then
+                    data.SetData(DataFormats.Text, strPickedString)
                 End If
                 Clipboard.SetDataObject(data, True)
                 MessageBox.Show("コピーしました。", "文字コピー")
@@ -242,18 +242,18 @@ Partial Public Class Form1
     Private Sub CopyFromTextBox_PUP(ByVal i As Integer, ByVal copy As Boolean)
         Try
             Dim enc As System.Text.Encoding = System.Text.Encoding.Unicode
-            Dim strPicedString As String = ""
+            Dim strPickedString As String = ""
             Dim bytData() As Byte
             If mjMapPUP(i) <> "" Then
                 bytData = UnicodeByteData(mjMapPUP(i).Substring(2, mjMapPUP(i).Length - 2))
-                strPicedString = enc.GetString(bytData)
+                strPickedString = enc.GetString(bytData)
             Else
-                strPicedString = ""
+                strPickedString = ""
             End If
-            If strPicedString <> "" Then
+            If strPickedString <> "" Then
                 Dim data As New DataObject()
-                If strPicedString.Length > 0 Then
-                    data.SetData(DataFormats.Text, strPicedString)
+                If strPickedString.Length > 0 Then
+                    data.SetData(DataFormats.Text, strPickedString)
                 End If
                 Clipboard.SetDataObject(data, True)
                 With tbLANBENEX
